@@ -9,12 +9,12 @@ Partial Public Class logins_saml
         If Page.IsPostBack = False Then
 
             Passwordstate.SystemSetting.QuerySAMLSessionVariables()
-            Dim expectedIssuer As Passwordstate.Saml.AccountSettings = New Passwordstate.Saml.AccountSettings
-            Dim req As Passwordstate.Saml.AuthRequest = New Passwordstate.Saml.AuthRequest(New Passwordstate.Saml.AppSettings, expectedIssuer)
+            Dim accountSettings As Passwordstate.Saml.AccountSettings = New Passwordstate.Saml.AccountSettings
+            Dim req As Passwordstate.Saml.AuthRequest = New Passwordstate.Saml.AuthRequest(New Passwordstate.Saml.AppSettings, accountSettings)
 
             ' This Redirect overload also ends the current response, so no later page processing
             ' runs for this request.
-            Response.Redirect(expectedIssuer.idp_sso_target_url)
+            Response.Redirect(accountSettings.idp_sso_target_url)
 
         End If
 
